@@ -50,9 +50,11 @@ Public Class FadingVolumeEffect
     '// arguments: none
     '// returns: Boolean - true if condition is met, false otherwise
     Public Function volumeEffectFinished() As Boolean Implements VolumeEffect.volumeEffectFinished
-        ' True once totalTicks steps have run, or once the current volume is at or below the
-        ' ending volume, whichever comes first.
-        If (ticksCount >= volumeParameters.totalTicks) OrElse (volumeParameters.endingVolume >= currentVolume) Then
+        ' True once totalTicks steps have run, or once the current volume has reached the ending
+        ' volume (at or above it for a fade in, at or below it for a fade out), whichever comes first.
+        If (ticksCount >= volumeParameters.totalTicks) OrElse _
+            (volumeFadeDirection = FadeDirection.fadeIn AndAlso currentVolume >= volumeParameters.endingVolume) OrElse _
+            (volumeFadeDirection = FadeDirection.fadeOut AndAlso currentVolume <= volumeParameters.endingVolume) Then
             '// Return a value true if the maximum number of units have been reached.
             Return True
         Else

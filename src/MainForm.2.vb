@@ -44,7 +44,7 @@ Partial Public Class MainForm
     ''' A zero return from set_wakeup_password_required counts as failure. The checkbox keeps its
     ''' new state either way, so the message sends the user to Power Options.
     ''' </summary>
-    Private Sub windows_prompt_for_password_check_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles run_at_start_check.CheckedChanged
+    Private Sub windows_prompt_for_password_check_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles windows_prompt_for_password_check.CheckedChanged
         If windows_prompt_for_password_check.Checked = True Then
             If Declaratives.set_wakeup_password_required(1) = 0 Then
                 MessageBox.Show("I was unable to set the password prompting parameters.  Use the 'Power Options' in Control Panel to set this option.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -96,7 +96,13 @@ Partial Public Class MainForm
         GlobalReminderSettings.getInstance().get_global_reminder_settings().is_testing_or_preview = True
         display_reminder(Alarm_Clock_of_Justice.GlobalReminderSettings.getInstance().get_global_reminder_settings(), False)
         GlobalReminderSettings.getInstance().get_global_reminder_settings().is_testing_or_preview = False
+        speak_reminder()
+    End Sub
 
+    ''' <summary>
+    ''' Speaks the reminder text when speak_text is checked, for the test button and the alarm.
+    ''' </summary>
+    Private Sub speak_reminder()
         If speak_text.Checked Then
             ' Success is reported before speaking. The Catch below overwrites this slot if speech
             ' fails.

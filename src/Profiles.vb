@@ -254,7 +254,7 @@ Public Class Profile
 
     ''' <summary>
     ''' Overwrites filepath and writes each pair as sibling Name and Value elements under Settings,
-    ''' the layout load_profile reads back.
+    ''' the layout load_profile reads back. Returns True after a save; a failure throws.
     ''' </summary>
     Public Function save_profile() As Boolean
         Try
@@ -273,6 +273,7 @@ Public Class Profile
             ' Also closes the open Settings element.
             this_xw.WriteEndDocument()
             this_xw.Close()
+            Return True
         Catch ex As Exception
             errmsg = "There was an error while saving profile: " + ex.Message + " source: " + ex.Source + ControlChars.NewLine + "The Alarm Clock of Justice can still continue to function normally, but saving or writing profile values won't be available."
             Throw ex

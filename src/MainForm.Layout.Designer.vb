@@ -1252,14 +1252,14 @@ Partial Class MainForm
         '
         'snooze_seconds
         '
-        Me.snooze_seconds.Location = New System.Drawing.Point(160, 43)
+        Me.snooze_seconds.Location = New System.Drawing.Point(190, 43)
         Me.snooze_seconds.Size = New System.Drawing.Size(60, 20)
         Me.snooze_seconds.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
         '
         'Label43
         '
         Me.Label43.AutoSize = True
-        Me.Label43.Location = New System.Drawing.Point(225, 45)
+        Me.Label43.Location = New System.Drawing.Point(255, 45)
         Me.Label43.Text = "seconds"
         '
         'enforce_snooze_limit
@@ -1270,14 +1270,14 @@ Partial Class MainForm
         '
         'snooze_limits
         '
-        Me.snooze_limits.Location = New System.Drawing.Point(160, 68)
+        Me.snooze_limits.Location = New System.Drawing.Point(190, 68)
         Me.snooze_limits.Size = New System.Drawing.Size(60, 20)
         Me.snooze_limits.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         '
         'Label61
         '
         Me.Label61.AutoSize = True
-        Me.Label61.Location = New System.Drawing.Point(225, 70)
+        Me.Label61.Location = New System.Drawing.Point(255, 70)
         Me.Label61.Text = "snoozes"
         '
         'snooze_replay_alarm
@@ -1294,14 +1294,14 @@ Partial Class MainForm
         '
         'snooze_volume
         '
-        Me.snooze_volume.Location = New System.Drawing.Point(160, 118)
+        Me.snooze_volume.Location = New System.Drawing.Point(190, 118)
         Me.snooze_volume.Size = New System.Drawing.Size(60, 20)
         Me.snooze_volume.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
         '
         'Label47
         '
         Me.Label47.AutoSize = True
-        Me.Label47.Location = New System.Drawing.Point(225, 120)
+        Me.Label47.Location = New System.Drawing.Point(255, 120)
         Me.Label47.Text = "%"
         '
         'Label44

@@ -72,8 +72,12 @@ Public Module Helpers
                                      For Each open_form As Form In Application.OpenForms
                                          If open_form.Modal AndAlso open_form.Visible AndAlso Not answered.Contains(open_form) AndAlso next_answer < answers.Length Then
                                              answered.Add(open_form)
+                                             Dim answer As Action(Of Form) = answers(next_answer)
+                                             Dim dialog As Form = open_form
                                              next_answer += 1
-                                             answers(next_answer - 1)(open_form)
+                                             ' Answered later from the dialog's own loop, so that a
+                                             ' message box it opens is answered too.
+                                             dialog.BeginInvoke(New MethodInvoker(Sub() answer(dialog)))
                                              Exit For
                                          End If
                                      Next

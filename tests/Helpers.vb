@@ -41,10 +41,12 @@ Public Module Helpers
     End Function
 
     ''' <summary>
-    ''' Raises Click as a mouse click does, also for a control on a tab that isn't showing.
+    ''' Raises Click and MouseClick as a mouse click does, also for a control on a tab that isn't
+    ''' showing.
     ''' </summary>
     Public Sub click(ByVal target As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
     End Sub
 
     ''' <summary>

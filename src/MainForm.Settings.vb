@@ -22,19 +22,19 @@ Partial Public Class MainForm
     ''' <summary>
     ''' A one-time test ring after seconds, then the system is asked to go to state.
     ''' </summary>
-    Friend Sub test_power(ByVal state As PowerState, ByVal seconds As Decimal)
+    Friend Sub test_power(ByVal state As PowerState, ByVal state_name As String, ByVal seconds As Decimal)
         Dim ring_at As DateTime = Now.AddSeconds(seconds)
         run_after(seconds, Sub() ring_alarm())
         Dim went As Boolean = Application.SetSuspendState(state, False, False)
-        set_status_slot(If(went, "The system went to ", "The system didn't go to ") & state.ToString().ToLower() & "; the test ring comes at " & ring_at.ToString(atime.CustomFormat), status_slots.tests)
+        set_status_slot(If(went, "The system went to ", "The system didn't go to ") & state_name & "; the test ring comes at " & ring_at.ToString(atime.CustomFormat), status_slots.tests)
     End Sub
 
     Private Sub test_standby_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles standby_menu.Click, Button9.Click
-        test_power(PowerState.Suspend, test_standby_seconds.Value)
+        test_power(PowerState.Suspend, "standby", test_standby_seconds.Value)
     End Sub
 
     Private Sub test_hibernate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hibernate_menu.Click, Button7.Click
-        test_power(PowerState.Hibernate, test_hibernate_seconds.Value)
+        test_power(PowerState.Hibernate, "hibernate", test_hibernate_seconds.Value)
     End Sub
 
     Friend Function capabilities_text() As String

@@ -149,6 +149,8 @@ Partial Public Class MainForm
     ''' random, extreme random, alternating.
     ''' </summary>
     Friend Sub volume_action()
+        ' The effects of an earlier run stop before their list is made anew.
+        stop_volume_effects()
         VolumeEffects.initialize(Environment.OSVersion.Version.Major >= 6)
         If unmute_effect_check.Checked Then VolumeEffects.setMuteAuto(0)
         If set_volume_effect_check.Checked Then VolumeEffects.setVolumeAuto(percent_to_volume(effect_volume_percent_amount.Value))
@@ -171,7 +173,6 @@ Partial Public Class MainForm
                 VolumeEffects.addVolumeEffect(New RandomVolumeEffect(volume_parameters(alt_mute_seconds.Value, 0, 0)))
             Next
         End If
-        stop_volume_effects()
         If VolumeEffects.getVolumeEffectsList().Count > 0 Then
             VolumeEffects.prepareToRun()
             effects_timer = New System.Timers.Timer(1000 / ticks_a_second)

@@ -31,7 +31,7 @@ Public Class AlarmTests
 
     <Fact>
     Public Sub an_activated_alarm_rings_at_its_time_and_deactivate_stops_it()
-        Dim form As MainForm = form_at(Now.TimeOfDay.Add(TimeSpan.FromSeconds(1)), Today.DayOfWeek)
+        Dim form As MainForm = form_at(Now.TimeOfDay.Add(TimeSpan.FromSeconds(2)), Today.DayOfWeek)
         form.speak_text.Checked = False
         form.timer_intervals_combo.SelectedIndex = 0
         click(form.activation_button)

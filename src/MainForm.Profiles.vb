@@ -61,6 +61,14 @@ Partial Public Class MainForm
             ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight}
     End Function
 
+    ''' <summary>
+    ''' The alignment of the checked a_* radio; the middle, as profile_to_form takes, when none is.
+    ''' </summary>
+    Private Function checked_alignment() As ContentAlignment
+        Dim index As Integer = Array.FindIndex(alignment_radios(), Function(radio) radio.Checked)
+        Return alignment_values()(If(index < 0, 4, index))
+    End Function
+
     Private Function profile_path(ByVal name As String) As String
         Return Path.Combine(dataDirectory, name & ".xml")
     End Function
@@ -183,10 +191,7 @@ Partial Public Class MainForm
         config.set_value("Reminder_FontSize", font_chooser.Font.Size.ToString())
         config.set_value("Reminder_FontStyle", CInt(font_chooser.Font.Style).ToString())
         config.set_value("Reminder_forecolor", colorchooser.Color.ToArgb().ToString())
-        Dim radios() As RadioButton = alignment_radios()
-        For i As Integer = 0 To radios.Length - 1
-            If radios(i).Checked Then config.set_value("text_align", CInt(alignment_values()(i)).ToString())
-        Next
+        config.set_value("text_align", CInt(checked_alignment()).ToString())
         Dim rms As reminder_settings = GlobalReminderSettings.getInstance().get_global_reminder_settings()
         config.set_value("Reminder_backcolor", rms.background_color.ToArgb().ToString())
         config.set_value("Random_colors", rms.display_random_colors.ToString())
@@ -277,9 +282,7 @@ Partial Public Class MainForm
         Dim name As String = ask_profile_name()
         If name Is Nothing Then Exit Sub
         Dim config As New Profile()
-        For Each pair As KeyValuePair(Of String, String) In current_profile.values
-            config.set_value(pair.Key, pair.Value)
-        Next
+        copy_values(current_profile, config)
         form_to_profile(config)
         config.set_value("Name", name)
         config.filepath = profile_path(name)
@@ -299,9 +302,13 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function default_profile_with(ByVal config As Profile) As Profile
         default_profile.clear_variables()
-        For Each pair As KeyValuePair(Of String, String) In config.values
-            default_profile.set_value(pair.Key, pair.Value)
-        Next
+        copy_values(config, default_profile)
         Return default_profile
     End Function
+
+    Private Sub copy_values(ByVal source As Profile, ByVal destination As Profile)
+        For Each pair As KeyValuePair(Of String, String) In source.values
+            destination.set_value(pair.Key, pair.Value)
+        Next
+    End Sub
 End Class

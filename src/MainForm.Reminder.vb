@@ -37,10 +37,7 @@ Partial Public Class MainForm
         rms.reminder_text = reminder_text.Text
         rms.text_font = font_chooser.Font
         rms.forecolor = colorchooser.Color
-        Dim radios() As RadioButton = alignment_radios()
-        For i As Integer = 0 To radios.Length - 1
-            If radios(i).Checked Then rms.text_align = alignment_values()(i)
-        Next
+        rms.text_align = checked_alignment()
     End Sub
 
     ''' <summary>

@@ -48,6 +48,9 @@ Partial Public Class MainForm
 
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If autosave_config.Checked AndAlso current_profile IsNot Nothing Then save_current_profile()
+        ' A hidden reminder would hold the program open after the last window has closed.
+        If reminder IsNot Nothing Then reminder.Dispose()
+        reminder = Nothing
         nf1.Visible = False
     End Sub
 
@@ -133,7 +136,14 @@ Partial Public Class MainForm
         stop_alarm()
     End Sub
 
+    ''' <summary>
+    ''' A reminder cancels every Closing, so the reminders go first; then each window's FormClosing
+    ''' saves its profile as the program exits.
+    ''' </summary>
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+        For Each open_reminder As reminder_form In Application.OpenForms.OfType(Of reminder_form)().ToList()
+            open_reminder.Dispose()
+        Next
         Application.Exit()
     End Sub
 End Class

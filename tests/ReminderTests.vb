@@ -27,6 +27,7 @@ Public Class ReminderTests
         click(form.reminder_test_button)
         Assert.Equal("This is the reminder form.  Snooze is not enabled right now.", reminder.Label1.Text)
         form.Close()
+        Assert.True(reminder.IsDisposed)
     End Sub
 
     <Fact>

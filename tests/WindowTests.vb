@@ -71,4 +71,21 @@ Public Class WindowTests
         Assert.True(form.Panel1.Visible)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub exit_after_a_reminder_closes_every_window_and_saves_the_profile()
+        Dim folder As String = new_folder()
+        Dim form As MainForm = new_main_form(folder)
+        form.speak_text.Checked = False
+        click(form.reminder_test_button)
+        CType(field(form, "reminder"), reminder_form).close_reminder()
+        form.snooze_seconds.Value = 42
+        ' Exit from the tray menu while the program's message loop runs, as it does for a user.
+        form.BeginInvoke(New MethodInvoker(Sub() form.MenuItem2.PerformClick()))
+        Application.Run(form)
+        Assert.Empty(Application.OpenForms)
+        form = new_main_form(folder)
+        Assert.Equal(42D, form.snooze_seconds.Value)
+        form.Close()
+    End Sub
 End Class

@@ -19,4 +19,10 @@ Public Module Declaratives
     ''' 1 keeps the system from sleeping while idle, 0 lets it; returns 0 on failure.
     ''' </summary>
     Public Declare Function prevent_idle_sleep Lib "acoj_system.dll" (ByVal prevent As Integer) As Integer
+    ''' <summary>
+    ''' Wakes the computer from standby or hibernation the given seconds from now; 0 cancels the
+    ''' wake. Returns 0 on failure.
+    ''' </summary>
+    Public Declare Function set_wake_timer Lib "acoj_system.dll" (ByVal seconds As Integer) As Integer
+    Public Declare Sub turn_off_monitor Lib "acoj_system.dll" ()
 End Module

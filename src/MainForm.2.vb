@@ -55,6 +55,18 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The program starts with Windows through the current user's Run key.
+    ''' </summary>
+    Private Sub run_at_start_check_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles run_at_start_check.CheckedChanged
+        Using run_key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+            If run_at_start_check.Checked Then
+                run_key.SetValue(Application.ProductName, """" & Application.ExecutablePath & """")
+            Else
+                run_key.DeleteValue(Application.ProductName, False)
+            End If
+        End Using
+    End Sub
     Public Enum status_slots
         alarm
         tests

@@ -84,12 +84,23 @@ Partial Public Class MainForm
         Dim intervals() As Integer = {250, 500, 1000, 2000}
         alarm_checker.Interval = intervals(Math.Max(0, timer_intervals_combo.SelectedIndex))
         alarm_checker.Start()
-        set_status_slot("The alarm will ring " & next_alarm_time.ToString("dddd ") & next_alarm_time.ToString(atime.CustomFormat), status_slots.alarm)
+        Dim wake_note As String = If(wake_comp.Checked, wake_computer_at(next_alarm_time.AddSeconds(-wakeupsetting.Value)), "")
+        set_status_slot("The alarm will ring " & next_alarm_time.ToString("dddd ") & next_alarm_time.ToString(atime.CustomFormat) & wake_note, status_slots.alarm)
     End Sub
+
+    ''' <summary>
+    ''' Asks the system helper to wake the computer at wake_at, at once when that is past. Returns
+    ''' "", or the status bar's note when the helper fails.
+    ''' </summary>
+    Private Function wake_computer_at(ByVal wake_at As DateTime) As String
+        If Declaratives.set_wake_timer(CInt(Math.Max(1, (wake_at - Now).TotalSeconds))) <> 0 Then Return ""
+        Return " (I couldn't set the computer to wake up at " & wake_at.ToString(atime.CustomFormat) & ")"
+    End Function
 
     Public Sub deactivate_alarm()
         alarm_active = False
         alarm_checker.Stop()
+        Declaratives.set_wake_timer(0)
         If is_ringing Then stop_alarm()
         cancel_insomniac()
         activation_button.Text = "Activate"
@@ -102,6 +113,7 @@ Partial Public Class MainForm
         If alarm_active AndAlso Now >= next_alarm_time Then
             next_alarm_time = next_alarm_after(next_alarm_time)
             ring_alarm()
+            If wake_comp.Checked Then set_status_slot(status_slot_texts(status_slots.alarm) & wake_computer_at(next_alarm_time.AddSeconds(-wakeupsetting.Value)), status_slots.alarm)
         End If
     End Sub
 

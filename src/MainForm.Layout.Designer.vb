@@ -491,24 +491,28 @@ Partial Class MainForm
         Me.wake_comp.AutoSize = True
         Me.wake_comp.Location = New System.Drawing.Point(465, 5)
         Me.wake_comp.Text = "Wake the computer for the alarm"
+        Me.mtooltip.SetToolTip(Me.wake_comp, "Wakes the computer from standby or hibernation before the alarm; the Settings tab says how long before")
         '
         'activated_label
         '
         Me.activated_label.Location = New System.Drawing.Point(465, 30)
         Me.activated_label.Size = New System.Drawing.Size(310, 20)
         Me.activated_label.Text = ""
+        Me.mtooltip.SetToolTip(Me.activated_label, "The text the tray icon shows while the alarm is active")
         '
         'activation_button
         '
         Me.activation_button.Location = New System.Drawing.Point(465, 56)
         Me.activation_button.Size = New System.Drawing.Size(100, 28)
         Me.activation_button.Text = "Activate"
+        Me.mtooltip.SetToolTip(Me.activation_button, "Turns the alarm on for the checked days, or off again")
         '
         'Button12
         '
         Me.Button12.Location = New System.Drawing.Point(570, 56)
         Me.Button12.Size = New System.Drawing.Size(100, 28)
         Me.Button12.Text = "Test alarm"
+        Me.mtooltip.SetToolTip(Me.Button12, "Rings the alarm now, with every action, to try it out")
         '
         'stop_alarm_panel
         '
@@ -1255,6 +1259,7 @@ Partial Class MainForm
         Me.snooze_seconds.Location = New System.Drawing.Point(190, 43)
         Me.snooze_seconds.Size = New System.Drawing.Size(60, 20)
         Me.snooze_seconds.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.snooze_seconds, "How long each snooze lasts, in seconds")
         '
         'Label43
         '
@@ -1387,6 +1392,7 @@ Partial Class MainForm
         Me.action_dr.Location = New System.Drawing.Point(110, 22)
         Me.action_dr.Size = New System.Drawing.Size(70, 20)
         Me.action_dr.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.action_dr, "Seconds after the alarm time before the reminder shows")
         '
         'Label51
         '
@@ -1405,6 +1411,7 @@ Partial Class MainForm
         Me.action_ve.Location = New System.Drawing.Point(110, 52)
         Me.action_ve.Size = New System.Drawing.Size(70, 20)
         Me.action_ve.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.action_ve, "Seconds after the alarm time before the volume is set")
         '
         'Label53
         '
@@ -1423,6 +1430,7 @@ Partial Class MainForm
         Me.action_of.Location = New System.Drawing.Point(110, 82)
         Me.action_of.Size = New System.Drawing.Size(70, 20)
         Me.action_of.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.action_of, "Seconds after the alarm time before the program runs")
         '
         'Label55
         '
@@ -1441,6 +1449,7 @@ Partial Class MainForm
         Me.action_mf.Location = New System.Drawing.Point(110, 112)
         Me.action_mf.Size = New System.Drawing.Size(70, 20)
         Me.action_mf.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.action_mf, "Seconds after the alarm time before the media file plays")
         '
         'Label57
         '
@@ -1467,6 +1476,7 @@ Partial Class MainForm
         Me.backup_alarm_minutes.Location = New System.Drawing.Point(10, 18)
         Me.backup_alarm_minutes.Size = New System.Drawing.Size(60, 20)
         Me.backup_alarm_minutes.Maximum = New Decimal(New Integer() {1440, 0, 0, 0})
+        Me.mtooltip.SetToolTip(Me.backup_alarm_minutes, "The built-in song plays this many minutes after the alarm, unless the alarm was stopped")
         '
         'Label62
         '
@@ -1491,6 +1501,7 @@ Partial Class MainForm
         Me.constantly_set_volume.AutoSize = True
         Me.constantly_set_volume.Location = New System.Drawing.Point(5, 128)
         Me.constantly_set_volume.Text = "Keep the volume at"
+        Me.mtooltip.SetToolTip(Me.constantly_set_volume, "Sets the volume again every second while the alarm rings and no volume effect runs")
         '
         'constant_volume_level
         '
@@ -1518,6 +1529,7 @@ Partial Class MainForm
         Me.failsafe_alarm.AutoSize = True
         Me.failsafe_alarm.Location = New System.Drawing.Point(8, 18)
         Me.failsafe_alarm.Text = "Failsafe alarm"
+        Me.mtooltip.SetToolTip(Me.failsafe_alarm, "Plays the built-in song when the media file or the program can't start")
         '
         'failsafe_seconds
         '
@@ -1545,6 +1557,7 @@ Partial Class MainForm
         Me.insomniac_checkbox.AutoSize = True
         Me.insomniac_checkbox.Location = New System.Drawing.Point(8, 18)
         Me.insomniac_checkbox.Text = "Ring once more after"
+        Me.mtooltip.SetToolTip(Me.insomniac_checkbox, "Rings the alarm once more this many seconds after you stopped it")
         '
         'insomniac_seconds
         '
@@ -1745,6 +1758,7 @@ Partial Class MainForm
         Me.timer_intervals_combo.Location = New System.Drawing.Point(200, 239)
         Me.timer_intervals_combo.Size = New System.Drawing.Size(80, 21)
         Me.timer_intervals_combo.Items.AddRange(New Object() {"0.25 s", "0.5 s", "1 s", "2 s"})
+        Me.mtooltip.SetToolTip(Me.timer_intervals_combo, "How often the alarm time is checked; a shorter time rings closer to the second")
         '
         'show_capabilities_btn
         '

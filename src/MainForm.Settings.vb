@@ -20,13 +20,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' A one-time test ring after seconds, then the system is asked to go to state.
+    ''' A one-time test ring after seconds, then the system is asked to go to state; the computer
+    ''' wakes for the test ring.
     ''' </summary>
     Friend Sub test_power(ByVal state As PowerState, ByVal state_name As String, ByVal seconds As Decimal)
         Dim ring_at As DateTime = Now.AddSeconds(seconds)
         run_after(seconds, Sub() ring_alarm())
+        Dim wake_note As String = wake_computer_at(ring_at)
         Dim went As Boolean = Application.SetSuspendState(state, False, False)
-        set_status_slot(If(went, "The system went to ", "The system didn't go to ") & state_name & "; the test ring comes at " & ring_at.ToString(atime.CustomFormat), status_slots.tests)
+        set_status_slot(If(went, "The system went to ", "The system didn't go to ") & state_name & "; the test ring comes at " & ring_at.ToString(atime.CustomFormat) & wake_note, status_slots.tests)
     End Sub
 
     Private Sub test_standby_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles standby_menu.Click, Button9.Click

@@ -35,6 +35,7 @@ Partial Public Class MainForm
             VolumeEffects.setMuteAuto(1)
             stop_mute_panel.Visible = True
         End If
+        If on_snooze_turn_off_monitor_check.Checked Then Declaratives.turn_off_monitor()
         snooze_waiter = run_after(seconds, AddressOf end_snooze)
     End Sub
 

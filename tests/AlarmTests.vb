@@ -39,9 +39,33 @@ Public Class AlarmTests
         Assert.True(wait_for(Function() form.stop_alarm_panel.Visible, 4))
         Assert.Contains("The alarm is ringing", form.status_text.Text)
         Assert.True(form.next_alarm_time > Now.AddHours(23))
+        Assert.InRange(wake_time(), New DateTimeOffset(form.next_alarm_time).ToUnixTimeSeconds() - 302, New DateTimeOffset(form.next_alarm_time).ToUnixTimeSeconds() - 298)
         click(form.activation_button)
         Assert.False(form.stop_alarm_panel.Visible)
         Assert.Contains("The alarm is off", form.status_text.Text)
+        Assert.Equal(0L, wake_time())
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub activating_wakes_the_computer_only_with_wake_comp_at_once_when_past_and_tells_a_failure()
+        Dim home As String = new_folder()
+        Environment.SetEnvironmentVariable("HOME", home)
+        Dim form As MainForm = new_main_form()
+        form.atime.Value = Now.AddMinutes(10)
+        form.wake_comp.Checked = False
+        click(form.activation_button)
+        Assert.Equal(0L, wake_time())
+        click(form.activation_button)
+        form.wake_comp.Checked = True
+        form.wakeupsetting.Value = 3600
+        click(form.activation_button)
+        Assert.InRange(wake_time() - DateTimeOffset.Now.ToUnixTimeSeconds(), 0L, 2L)
+        click(form.activation_button)
+        Environment.SetEnvironmentVariable("HOME", Path.Combine(home, "missing"))
+        click(form.activation_button)
+        Assert.Contains("(I couldn't set the computer to wake up at", form.status_text.Text)
+        Environment.SetEnvironmentVariable("HOME", home)
         form.Close()
     End Sub
 

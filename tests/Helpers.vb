@@ -36,6 +36,15 @@ Public Module Helpers
         Return form
     End Function
 
+    ''' <summary>
+    ''' When the system helper's stand-in is to wake the computer, in seconds since 1970; 0 when
+    ''' no wake is set.
+    ''' </summary>
+    Public Function wake_time() As Long
+        Dim wake_file As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".acoj_wake_timer")
+        Return If(File.Exists(wake_file), CLng(File.ReadAllText(wake_file)), 0)
+    End Function
+
     Public Function field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target)
     End Function

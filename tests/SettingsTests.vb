@@ -9,6 +9,7 @@ Public Class SettingsTests
         Assert.Contains("password on resume: unknown", form.capabilities_text())
         form.run_at_start_check.Checked = True
         Assert.Equal(-1, Declaratives.requires_logon_from_hibernate())
+        form.run_at_start_check.Checked = False
         form.windows_prompt_for_password_check.Checked = True
         Assert.Equal(1, Declaratives.requires_logon_from_hibernate())
         form.Close()
@@ -20,6 +21,17 @@ Public Class SettingsTests
         form = new_main_form(folder)
         Assert.False(form.windows_prompt_for_password_check.Checked)
         Assert.Equal(0, Declaratives.requires_logon_from_hibernate())
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub run_at_start_writes_the_run_value_and_clearing_it_removes_it()
+        Dim run_key As String = "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run"
+        Dim form As MainForm = new_main_form()
+        form.run_at_start_check.Checked = True
+        Assert.Equal("""" & Application.ExecutablePath & """", Microsoft.Win32.Registry.GetValue(run_key, "Alarm Clock of Justice", Nothing))
+        form.run_at_start_check.Checked = False
+        Assert.Null(Microsoft.Win32.Registry.GetValue(run_key, "Alarm Clock of Justice", Nothing))
         form.Close()
     End Sub
 
@@ -56,6 +68,7 @@ Public Class SettingsTests
         form.test_standby_seconds.Value = 1
         form.standby_menu.PerformClick()
         Assert.Contains("The system didn't go to standby; the test ring comes at", form.status_text.Text)
+        Assert.InRange(wake_time() - DateTimeOffset.Now.ToUnixTimeSeconds(), 0L, 2L)
         Assert.False(form.stop_alarm_panel.Visible)
         Assert.True(wait_for(Function() form.stop_alarm_panel.Visible, 3))
         form.Close()

@@ -59,6 +59,16 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub show_tooltips_switches_the_controls_tips()
+        Dim form As MainForm = new_main_form()
+        Assert.True(form.mtooltip.Active)
+        Assert.NotEmpty(form.mtooltip.GetToolTip(form.activation_button))
+        form.show_tooltips.Checked = False
+        Assert.False(form.mtooltip.Active)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub welcome_panel_hides_for_good()
         Dim folder As String = new_folder()
         Dim form As MainForm = new_main_form(folder)

@@ -84,9 +84,17 @@ Partial Public Class MainForm
         Dim intervals() As Integer = {250, 500, 1000, 2000}
         alarm_checker.Interval = intervals(Math.Max(0, timer_intervals_combo.SelectedIndex))
         alarm_checker.Start()
-        Dim wake_note As String = If(wake_comp.Checked, wake_computer_at(next_alarm_time.AddSeconds(-wakeupsetting.Value)), "")
+        Dim wake_note As String = wake_for_next_alarm()
         set_status_slot("The alarm will ring " & next_alarm_time.ToString("dddd ") & next_alarm_time.ToString(atime.CustomFormat) & wake_note, status_slots.alarm)
     End Sub
+
+    ''' <summary>
+    ''' With wake_comp checked, the computer wakes wakeupsetting seconds before next_alarm_time.
+    ''' </summary>
+    Private Function wake_for_next_alarm() As String
+        If Not wake_comp.Checked Then Return ""
+        Return wake_computer_at(next_alarm_time.AddSeconds(-wakeupsetting.Value))
+    End Function
 
     ''' <summary>
     ''' Asks the system helper to wake the computer at wake_at, at once when that is past. Returns
@@ -113,7 +121,7 @@ Partial Public Class MainForm
         If alarm_active AndAlso Now >= next_alarm_time Then
             next_alarm_time = next_alarm_after(next_alarm_time)
             ring_alarm()
-            If wake_comp.Checked Then set_status_slot(status_slot_texts(status_slots.alarm) & wake_computer_at(next_alarm_time.AddSeconds(-wakeupsetting.Value)), status_slots.alarm)
+            set_status_slot(status_slot_texts(status_slots.alarm) & wake_for_next_alarm(), status_slots.alarm)
         End If
     End Sub
 

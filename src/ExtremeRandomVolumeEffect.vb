@@ -55,8 +55,8 @@ Public Class ExtremeRandomVolumeEffect
         ' the state changes after calls 5, 10 and 15, and each of those calls still used the old
         ' state.
         If ticksCount Mod transitionTickCount = 0 Then
-            ' Yields 0, 1 or 2 only.
-            randomState = randomNumbers.Next(0, 3)
+            ' Yields 0 to 3, one of the four cases above.
+            randomState = randomNumbers.Next(0, 4)
         End If
         Return currentVolume
     End Function

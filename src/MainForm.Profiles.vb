@@ -110,7 +110,9 @@ Partial Public Class MainForm
     Private Function read_profile(ByVal config As Profile) As Boolean
         Try
             config.clear_variables()
-            Return config.load_profile()
+            If config.load_profile() Then Return True
+            ' A False return has set errmsg as well; it is told the same way.
+            Throw New InvalidDataException(config.errmsg)
         Catch ex As Exception
             MessageBox.Show(config.errmsg, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             config.load_defaults()

@@ -25,7 +25,8 @@ Public Class Profile
 
     ''' <summary>
     ''' Reads a flat list of Name and Value elements, pairing each Value with the most recent Name.
-    ''' Failures set errmsg and then rethrow, so callers read errmsg after catching.
+    ''' Failures set errmsg and then rethrow, except a Value with no Name before it, which returns
+    ''' False; either way callers read errmsg.
     ''' </summary>
     Public Function load_profile() As Boolean
         Dim cfg As XmlTextReader = Nothing
@@ -59,6 +60,7 @@ Public Class Profile
                                 loopread = False
                                 errmsg = "Error: The profile file " + Me.filepath + " was not able to be loaded.  The file may be damaged or corrupt."
                                 is_error = True
+                                Exit Select
                             End If
                             ' values is not cleared first, so a key already present makes Add
                             ' throw; this ends in the general Catch.
@@ -258,22 +260,23 @@ Public Class Profile
     ''' </summary>
     Public Function save_profile() As Boolean
         Try
-            Dim this_xw As New XmlTextWriter(Me.filepath, Encoding.Unicode)
-            this_xw.Formatting = Formatting.Indented
-            this_xw.WriteStartDocument()
-            this_xw.WriteStartElement("Settings")
-            this_xw.WriteComment("Alarm Clock of Justice profile file.  Don't change any of these values unless you want to have fun.")
+            Using this_xw As New XmlTextWriter(Me.filepath, Encoding.Unicode)
+                this_xw.Formatting = Formatting.Indented
+                this_xw.WriteStartDocument()
+                this_xw.WriteStartElement("Settings")
+                this_xw.WriteComment("Alarm Clock of Justice profile file.  Don't change any of these values unless you want to have fun.")
 
-            ' Name must come before its Value, because load_profile pairs each Value with the Name
-            ' before it.
-            For Each pair As KeyValuePair(Of String, String) In values
-                this_xw.WriteElementString("Name", pair.Key)
-                this_xw.WriteElementString("Value", pair.Value)
-            Next
-            ' Also closes the open Settings element.
-            this_xw.WriteEndDocument()
-            this_xw.Close()
-            Return True
+                ' Name must come before its Value, because load_profile pairs each Value with the Name
+                ' before it.
+                For Each pair As KeyValuePair(Of String, String) In values
+                    this_xw.WriteElementString("Name", pair.Key)
+                    this_xw.WriteElementString("Value", pair.Value)
+                Next
+                ' Also closes the open Settings element.
+                this_xw.WriteEndDocument()
+                this_xw.Close()
+                Return True
+            End Using
         Catch ex As Exception
             errmsg = "There was an error while saving profile: " + ex.Message + " source: " + ex.Source + ControlChars.NewLine + "The Alarm Clock of Justice can still continue to function normally, but saving or writing profile values won't be available."
             Throw ex

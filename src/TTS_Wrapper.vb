@@ -28,7 +28,6 @@ Public Class tts_wrapper
         End If
         If selected_voice < 0 OrElse selected_voice >= Alarm_Clock_of_Justice.tts_wrapper.voices.Count Then Return False
 
-        should_stop_speaking = False
         selected_voice_index = selected_voice
 
         If Not tts_thread Is Nothing AndAlso tts_thread.IsAlive Then
@@ -38,6 +37,8 @@ Public Class tts_wrapper
             tts_thread.Join(1000)
 
         End If
+        ' Cleared only after the old thread was stopped, so the new one is not stopped too.
+        should_stop_speaking = False
         'NOTE: We should pass the text as a parameter into the new thread's sub to avoid any race conditions.
         'For now, however, this will be fine.
         text_to_speak = text

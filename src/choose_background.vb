@@ -35,7 +35,10 @@ Public Class choose_background
             Exit Sub
         Else
             Try
-                preview_pic.Image = Image.FromFile(image_path.Text)
+                Dim new_image As Image = Image.FromFile(image_path.Text)
+                ' Releases the file of the image shown before.
+                If preview_pic.Image IsNot Nothing Then preview_pic.Image.Dispose()
+                preview_pic.Image = new_image
             Catch ex As Exception
                 MessageBox.Show("There was an error displaying your image: " & ex.Message & vbNewLine & "Please choose another image.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
@@ -114,6 +117,8 @@ Public Class choose_background
     End Sub
 
     Private Sub cancel_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancel_button.Click
+        ' Releases the previewed file, as OK does.
+        If preview_pic.Image IsNot Nothing Then preview_pic.Image.Dispose()
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 

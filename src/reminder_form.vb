@@ -49,7 +49,7 @@ Public Class reminder_form
 Protected Overrides Sub WndProc(ByRef m As Message)
         Dim do_suppress As Boolean = False
         ' Only while snoozing is allowed. A zero WParam on WM_NCACTIVATE means the window is being
-        ' drawn as inactive. The base handler still runs for every message.
+        ' drawn as inactive; that message is kept from the base handler.
         If snooze_option_enabled Then
             Select Case m.Msg
                 Case 134 'WM_NCACTIVATE
@@ -61,7 +61,7 @@ Protected Overrides Sub WndProc(ByRef m As Message)
             End Select
         End If
 
-        MyBase.WndProc(m)
+        If Not do_suppress Then MyBase.WndProc(m)
     End Sub
     Public Sub show_me(ByRef rms As reminder_settings)
     End Sub
@@ -89,13 +89,16 @@ Protected Overrides Sub WndProc(ByRef m As Message)
             Try
 
                 ' If loading fails, the error is ignored and the panel keeps whatever image it had
-                ' before.
-                bk.BackgroundImage = System.Drawing.Image.FromFile(rms.background_image_file_path)
+                ' before. Otherwise that image is disposed, which releases its file.
+                Dim new_image As Image = System.Drawing.Image.FromFile(rms.background_image_file_path)
+                If bk.BackgroundImage IsNot Nothing Then bk.BackgroundImage.Dispose()
+                bk.BackgroundImage = new_image
                 bk.BackgroundImageLayout = rms.bk_layout
             Catch ex As Exception
 
             End Try
         Else
+            If bk.BackgroundImage IsNot Nothing Then bk.BackgroundImage.Dispose()
             bk.BackgroundImage = Nothing
 
 

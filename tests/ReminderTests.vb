@@ -78,6 +78,22 @@ Public Class ReminderTests
         Assert.False(tts_wrapper.speak_text("hello", form.voice_list.Items.Count, 1))
         Assert.True(tts_wrapper.speak_text("hello", 0, 1))
         tts_wrapper.stop_speaking()
+        ' An espeak-ng that takes a while, as with a sound card, and notes what it was given.
+        Dim folder As String = new_folder()
+        Dim slow_speaker As String = IO.Path.Combine(folder, "espeak-ng")
+        IO.File.WriteAllText(slow_speaker, "#!/bin/sh" & vbLf & "[ ""$1"" = --voices ] && exec /usr/bin/espeak-ng ""$@""" & vbLf & "cat >> ""$0.said""; echo >> ""$0.said""; sleep 0.3" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & slow_speaker).WaitForExit()
+        Dim old_path As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & old_path)
+        Try
+            tts_wrapper.speak_text("first", 0, 1)
+            Threading.Thread.Sleep(100)
+            tts_wrapper.speak_text("second", 0, 2)
+            Dim said As String = slow_speaker & ".said"
+            Assert.True(wait_for(Function() IO.File.Exists(said) AndAlso IO.File.ReadAllText(said) = "first" & vbLf & "second" & vbLf & "second" & vbLf, 3))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", old_path)
+        End Try
         form.Close()
     End Sub
 End Class

@@ -118,7 +118,7 @@ Partial Public Class MainForm
     Private Sub play_song()
         VolumeEffects.setMuteAuto(0)
         VolumeEffects.setVolumeAuto(65535)
-        song_player = New System.Media.SoundPlayer(My.Resources.acoj_song.l)
+        song_player = New System.Media.SoundPlayer(My.Resources.acoj_song.song)
         song_player.PlayLooping()
         backup_alarm_state = backup_alarm_states.playing
     End Sub

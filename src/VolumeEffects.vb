@@ -68,7 +68,7 @@ Public Class VolumeEffects
     End Function
 
     'This works with an Elapsed event from the backup alarm timer.
-    Public Shared Sub volumeEffectsRunner(ByVal soure As Object, ByVal e As ElapsedEventArgs)
+    Public Shared Sub volumeEffectsRunner(ByVal source As Object, ByVal e As ElapsedEventArgs)
         ' prepareToRun must run first. Otherwise this picks the first effect and throws, so that
         ' tick sets no volume.
         If (currentVolumeEffect Is Nothing) Then

@@ -79,7 +79,7 @@ Public Class choose_background
         End If
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles background_layout.SelectedIndexChanged
+    Private Sub background_layout_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles background_layout.SelectedIndexChanged
         ' SelectedIndex is -1 when nothing is selected, and that index into the image list would
         ' throw.
         If background_layout.SelectedIndex <> -1 Then
@@ -95,7 +95,7 @@ Public Class choose_background
         End If
     End Sub
 
-    Private Sub browse_button_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles browse_button.Click
+    Private Sub browse_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles browse_button.Click
         If image_of.ShowDialog() = Windows.Forms.DialogResult.OK Then
             image_path.Text = image_of.FileName
             preview_image()

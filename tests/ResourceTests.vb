@@ -12,7 +12,7 @@ Public Class ResourceTests
         Using label As New OrderingLabel()
             Assert.Equal(1, label.ImageList1.Images.Count)
         End Using
-        Assert.True(Alarm_Clock_of_Justice.My.Resources.acoj_song.l.Length > 44)
+        Assert.True(Alarm_Clock_of_Justice.My.Resources.acoj_song.song.Length > 44)
         For Each icon As Icon In {Alarm_Clock_of_Justice.My.Resources.acoj_song.Icon1, Alarm_Clock_of_Justice.My.Resources.acoj_song.activated, Alarm_Clock_of_Justice.My.Resources.acoj_song.playing}
             Assert.Equal(16, icon.Width)
         Next

@@ -46,7 +46,7 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.IO.UnmanagedMemoryStream similar to System.IO.MemoryStream.
         '''</summary>
-        Friend Shared ReadOnly Property l() As System.IO.UnmanagedMemoryStream
+        Friend Shared ReadOnly Property song() As System.IO.UnmanagedMemoryStream
             Get
                 Return ResourceManager.GetStream("acoj_song", resourceCulture)
             End Get

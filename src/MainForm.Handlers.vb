@@ -6,7 +6,6 @@ Imports Microsoft.Win32
 Imports System.Runtime.InteropServices
 Imports SpeechLib
 Imports WMPLib
-Imports IWshRuntimeLibrary
 
 
 Partial Public Class MainForm
@@ -104,9 +103,9 @@ Partial Public Class MainForm
     ''' the test reflects what is on screen. The preview flag is set only around display_reminder.
     ''' </summary>
     Private Sub reminder_test_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles reminder_test_button.Click
-        retrieve_rms_from_interface(Alarm_Clock_of_Justice.GlobalReminderSettings.getInstance().get_global_reminder_settings())
+        retrieve_rms_from_interface(GlobalReminderSettings.getInstance().get_global_reminder_settings())
         GlobalReminderSettings.getInstance().get_global_reminder_settings().is_testing_or_preview = True
-        display_reminder(Alarm_Clock_of_Justice.GlobalReminderSettings.getInstance().get_global_reminder_settings(), False)
+        display_reminder(GlobalReminderSettings.getInstance().get_global_reminder_settings(), False)
         GlobalReminderSettings.getInstance().get_global_reminder_settings().is_testing_or_preview = False
         speak_reminder()
     End Sub
@@ -128,7 +127,7 @@ Partial Public Class MainForm
                 ' Value is a Decimal. Option Strict Off lets it convert to Integer implicitly,
                 ' rounding any fraction.
                 repeats = repeat_text.Value
-                Alarm_Clock_of_Justice.tts_wrapper.speak_text(tmp_text, voice_list.SelectedIndex, repeats)
+                tts_wrapper.speak_text(tmp_text, voice_list.SelectedIndex, repeats)
             Catch err As Exception
                 ' The dialog appears only while is_testing_alarm is set; otherwise the failure
                 ' shows only in the status slot.

@@ -59,7 +59,6 @@ Public Class Profile
                                 is_error = True
                                 loopread = False
                                 errmsg = "Error: The profile file " + Me.filepath + " was not able to be loaded.  The file may be damaged or corrupt."
-                                is_error = True
                                 Exit Select
                             End If
                             ' values is not cleared first, so a key already present makes Add
@@ -98,7 +97,6 @@ Public Class Profile
     ''' lost.
     ''' </summary>
     Public Sub load_defaults()
-        Dim d As New DateTime
         clear_variables()
         Me.add_variable("Description", "Description")
         Me.add_variable("Name", "Default")

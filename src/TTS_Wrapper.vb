@@ -26,7 +26,7 @@ Public Class tts_wrapper
                 Return False
             End If
         End If
-        If selected_voice < 0 OrElse selected_voice >= Alarm_Clock_of_Justice.tts_wrapper.voices.Count Then Return False
+        If selected_voice < 0 OrElse selected_voice >= voices.Count Then Return False
 
         selected_voice_index = selected_voice
 
@@ -42,14 +42,11 @@ Public Class tts_wrapper
         'NOTE: We should pass the text as a parameter into the new thread's sub to avoid any race conditions.
         'For now, however, this will be fine.
         text_to_speak = text
-        Alarm_Clock_of_Justice.tts_wrapper.repeat_count = repeat_count
+        tts_wrapper.repeat_count = repeat_count
         tts_thread = New Threading.Thread(AddressOf speak_text_internal)
         tts_thread.Start()
 
-        Alarm_Clock_of_Justice.tts_wrapper.repeat_count = repeat_count
-
-
-        Return 1
+        Return True
 
     End Function
 
@@ -59,9 +56,9 @@ Public Class tts_wrapper
         ' instance.
         tts_voice = New SpVoice
 
-        tts_voice.Voice = tts_voice.GetVoices("", "").Item((selected_voice_index))
+        tts_voice.Voice = tts_voice.GetVoices("", "").Item(selected_voice_index)
         ' A repeat_count of zero or less speaks nothing.
-        For i As Integer = 1 To Alarm_Clock_of_Justice.tts_wrapper.repeat_count
+        For i As Integer = 1 To repeat_count
             tts_voice.Speak(text_to_speak, SpeechVoiceSpeakFlags.SVSFlagsAsync Or SpeechVoiceSpeakFlags.SVSFIsNotXML Or SpeechVoiceSpeakFlags.SVSFPurgeBeforeSpeak)
             ' Polling every 50 ms lets the stop flag end the thread in the middle of a sentence.
             While Not tts_voice.WaitUntilDone(50) 'timeout for thread to shut down - waiting until done does not allow the thread to exit and thus the alarm to shut off.

@@ -27,8 +27,8 @@ Public Class config_name_dialog
     End Sub
 
     Private Sub config_name_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles config_name.KeyDown
-        ' Key code 13 is Enter, which goes through the same check as clicking OK.
-        If (e.KeyValue = 13) Then
+        ' Enter goes through the same check as clicking OK.
+        If (e.KeyValue = Keys.Enter) Then
             Button1_Click(sender, e)
         End If
     End Sub

@@ -34,7 +34,7 @@ Public Class reminder_form
 #End Region
     Private Sub reminder_form_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = " "c Then
-            e.Handled = 1
+            e.Handled = True
         End If
     End Sub
     Private Sub reminder_form_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
@@ -133,7 +133,7 @@ Protected Overrides Sub WndProc(ByRef m As Message)
 
         Show()
 
-        Visible = 1
+        Visible = True
         ' Focus is set after Show because a hidden control cannot take focus.
         snoozen_button.Focus()
     End Sub
